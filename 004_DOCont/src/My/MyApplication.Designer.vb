@@ -8,5 +8,9 @@ Namespace My
         Public Sub New()
             MyBase.New()
         End Sub
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.DOCont.frm_AO
+        End Sub
     End Class
 End Namespace

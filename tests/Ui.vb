@@ -1,0 +1,62 @@
+' Test helpers: open a program's form, find and click its controls, read the stand-in's lines.
+Imports System.IO
+
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module Ui
+
+    ' Shows the form as its program would, which runs its Load handler.
+    Function Open(Of T As Form)(ByVal frm As T) As T
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Function Ctl(Of T As Control)(ByVal frm As Form, ByVal szName As String) As T
+        Return CType(frm.Controls.Find(szName, True)(0), T)
+    End Function
+
+    Sub Click(ByVal frm As Form, ByVal szName As String)
+        Ctl(Of Button)(frm, szName).PerformClick()
+    End Sub
+
+    ' Sends what the stand-in prints from now on to the returned writer.
+    Function Lines() As StringWriter
+        Dim sw As New StringWriter
+        Console.SetOut(sw)
+        Return sw
+    End Function
+
+    ' Runs fnDo once, iMs from now, from a WinForms Timer: for a click during a DoEvents loop.
+    Sub After(ByVal iMs As Integer, ByVal fnDo As Action)
+        Dim tmr As New Timer With {.Interval = iMs}
+        AddHandler tmr.Tick, Sub()
+                                 tmr.Stop()
+                                 fnDo()
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ' Lets the form run for iMs.
+    Sub Wait(ByVal iMs As Integer)
+        Dim swTime = Stopwatch.StartNew()
+        While swTime.ElapsedMilliseconds < iMs
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        End While
+    End Sub
+
+    ' Closes every MsgBox that opens in front of frm from now on; returns how many it closed.
+    Function CloseMsgBoxes(ByVal frm As Form) As Func(Of Integer)
+        Dim iClosed As Integer = 0
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                     If f IsNot frm Then f.Close() : iClosed += 1
+                                 Next
+                             End Sub
+        tmr.Start()
+        Return Function() iClosed
+    End Function
+
+End Module
