@@ -46,17 +46,24 @@ Friend Module Ui
         End While
     End Sub
 
-    ' Closes every MsgBox that opens in front of frm from now on; returns how many it closed.
-    Function CloseMsgBoxes(ByVal frm As Form) As Func(Of Integer)
-        Dim iClosed As Integer = 0
-        Dim tmr As New Timer With {.Interval = 100}
+End Module
+
+' Closes every MsgBox that opens in front of frm, from a WinForms Timer, and counts them.
+Friend Class MsgBoxCloser
+    Implements IDisposable
+    Public iClosed As Integer
+    Private ReadOnly tmr As New Timer With {.Interval = 100}
+
+    Sub New(ByVal frm As Form)
         AddHandler tmr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                      If f IsNot frm Then f.Close() : iClosed += 1
                                  Next
                              End Sub
         tmr.Start()
-        Return Function() iClosed
-    End Function
+    End Sub
 
-End Module
+    Sub Dispose() Implements IDisposable.Dispose
+        tmr.Dispose()
+    End Sub
+End Class
