@@ -11,4 +11,35 @@ Public Class AOTests
         End Using
     End Sub
 
+    <Fact>
+    Sub OutputsCurrentInMAAndAsCode()
+        Using frm = Open(New AO.frm_AO())
+            Ctl(Of ComboBox)(frm, "cbxAOCh").SelectedIndex = 1
+            Ctl(Of ComboBox)(frm, "cbxAOCfg").SelectedIndex = 1
+            Ctl(Of TextBox)(frm, "tbxAOVal").Text = "12.5"
+            Dim sw = Lines()
+            Click(frm, "cmdActive")
+            Ctl(Of TextBox)(frm, "tbxAOValH").Text = "FFF"
+            Click(frm, "OutputHex")
+            Ctl(Of TextBox)(frm, "tbxAOValH").Text = "800"
+            Click(frm, "OutputHex")
+            Assert.Equal({"board 0 AO channel 1 range 17 (4 to 20 mA), 0 mA",
+                          "board 0 AO channel 1 range 17 (4 to 20 mA), 12.5 mA",
+                          "board 0 AO channel 1 range 17 (4 to 20 mA), 20 mA",
+                          "board 0 AO channel 1 range 17 (4 to 20 mA), 12.002 mA"},
+                         sw.ToString().Replace("UniDAQ stand-in: ", "").Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub BoardWithoutAOSaysSoAndClosesTheDriver()
+        Using frm = Open(New AO.frm_AO()), msg As New MsgBoxCloser(frm)
+            Dim sw = Lines()
+            Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
+            Assert.Equal(1, msg.iClosed)
+            Assert.Empty(Ctl(Of ComboBox)(frm, "cbxAOCh").Items)
+            Assert.Contains("driver closed", sw.ToString())
+        End Using
+    End Sub
+
 End Class
