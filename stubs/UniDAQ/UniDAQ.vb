@@ -119,6 +119,13 @@ Public Module UniDAQ
         Return Nothing
     End Function
 
+    ' The board; wErr tells when it, or item wIndex of those that fnCount counts on it, is not there.
+    Private Function Find(ByVal wBoardNo As UShort, ByVal wIndex As Integer, ByVal fnCount As Func(Of IXUD_CARD_INFO, Integer), ByRef wErr As UShort) As Board
+        Dim b As Board = GetBoard(wBoardNo)
+        wErr = If(b Is Nothing, IXUD_NO_BOARD, If(wIndex >= fnCount(b.sCardInfo), IXUD_NO_CHANNEL, IXUD_NOERROR))
+        Return b
+    End Function
+
     ' ---- Driver and card information ----
 
     Public Function Ixud_DriverInit(ByRef wTotalBoards As UShort) As UShort
@@ -172,13 +179,9 @@ Public Module UniDAQ
 
     Public Function Ixud_ConfigAIEx(ByVal wBoardNo As UShort, ByVal wMode As UShort, ByVal dwBufSizeKB As UInteger, ByVal wCardType As UShort, ByVal wDelay As UShort, ByVal wReserved As UShort) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case b.sCardInfo.wAIChannels = 0 : wErr = IXUD_NO_CHANNEL
-                Case dwBufSizeKB = 0 : wErr = IXUD_BAD_VALUE
-            End Select
+            Dim b As Board = Find(wBoardNo, 0, Function(c) c.wAIChannels, wErr)
+            If wErr = 0 AndAlso dwBufSizeKB = 0 Then wErr = IXUD_BAD_VALUE
             If wErr <> 0 Then Return Refuse(wBoardNo, "AI config", wErr)
             b.dwBufSizeKB = dwBufSizeKB
             Report("board " & wBoardNo & " AI configured, buffer " & dwBufSizeKB & " KB, card type " & wCardType)
@@ -189,14 +192,10 @@ Public Module UniDAQ
     ' dwDataCount 0 samples continuously.
     Public Function Ixud_StartAI(ByVal wBoardNo As UShort, ByVal wChannel As UShort, ByVal wConfig As UShort, ByVal fSampleRate As Single, ByVal dwDataCount As UInteger) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wChannel >= b.sCardInfo.wAIChannels : wErr = IXUD_NO_CHANNEL
-                Case wConfig > 23 : wErr = IXUD_BAD_MODE
-                Case fSampleRate <= 0 OrElse fSampleRate > 200000 : wErr = IXUD_BAD_VALUE
-            End Select
+            Dim b As Board = Find(wBoardNo, wChannel, Function(c) c.wAIChannels, wErr)
+            If wErr = 0 AndAlso wConfig > 23 Then wErr = IXUD_BAD_MODE
+            If wErr = 0 AndAlso (fSampleRate <= 0 OrElse fSampleRate > 200000) Then wErr = IXUD_BAD_VALUE
             If wErr <> 0 Then Return Refuse(wBoardNo, "AI start", wErr)
             b.wAIChannel = wChannel
             b.fAIRate = fSampleRate
@@ -253,14 +252,9 @@ Public Module UniDAQ
     ' interrupts on the low, the high or both edges, between Ixud_InstallIrq and Ixud_RemoveIrq.
     Public Function Ixud_SetEventCallback(ByVal wBoardNo As UShort, ByVal wEventType As UShort, ByVal wInterruptSource As UShort, ByRef hEvent As UInteger, ByVal CallBackFunction As CallBackFun, ByVal dwCallBackParameter As UInteger) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wEventType <> 3 AndAlso wEventType <> 5 AndAlso wEventType <> 9 AndAlso wEventType <> 13 : wErr = IXUD_BAD_MODE
-                Case wEventType = 3 AndAlso b.sCardInfo.wAIChannels = 0 : wErr = IXUD_NO_CHANNEL
-                Case wEventType <> 3 AndAlso b.sCardInfo.wCounterChannels + b.sCardInfo.wDIOPorts = 0 : wErr = IXUD_NO_CHANNEL
-            End Select
+            Dim b As Board = Find(wBoardNo, 0, Function(c) If(wEventType = 3, c.wAIChannels, c.wCounterChannels + c.wDIOPorts), wErr)
+            If wErr = 0 AndAlso wEventType <> 3 AndAlso wEventType <> 5 AndAlso wEventType <> 9 AndAlso wEventType <> 13 Then wErr = IXUD_BAD_MODE
             If wErr <> 0 Then Return Refuse(wBoardNo, "event callback", wErr)
             b.fnCallBack = CallBackFunction
             b.wEventType = wEventType
@@ -280,16 +274,10 @@ Public Module UniDAQ
         Return IXUD_NOERROR
     End Function
 
-    Private Function IrqError(ByVal b As Board) As UShort
-        If b Is Nothing Then Return IXUD_NO_BOARD
-        If b.sCardInfo.wCounterChannels + b.sCardInfo.wDIOPorts = 0 Then Return IXUD_NO_CHANNEL
-        Return IXUD_NOERROR
-    End Function
-
     Public Function Ixud_InstallIrq(ByVal wBoardNo As UShort, ByVal dwInterruptMask As UInteger) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
-            Dim wErr As UShort = IrqError(b)
+            Dim wErr As UShort
+            Dim b As Board = Find(wBoardNo, 0, Function(c) c.wCounterChannels + c.wDIOPorts, wErr)
             If wErr <> 0 Then Return Refuse(wBoardNo, "install IRQ", wErr)
             b.bIrq = True
             b.lIrqCount = 0
@@ -300,8 +288,8 @@ Public Module UniDAQ
 
     Public Function Ixud_RemoveIrq(ByVal wBoardNo As UShort) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
-            Dim wErr As UShort = IrqError(b)
+            Dim wErr As UShort
+            Dim b As Board = Find(wBoardNo, 0, Function(c) c.wCounterChannels + c.wDIOPorts, wErr)
             If wErr <> 0 Then Return Refuse(wBoardNo, "remove IRQ", wErr)
             b.bIrq = False
             Report("board " & wBoardNo & " IRQ removed, " & b.lIrqCount & " interrupts delivered")
@@ -332,11 +320,10 @@ Public Module UniDAQ
                     Next
                     fnCall = b.fnCallBack
                     dwParam = b.dwParam
-                    If fnCall Is Nothing Then
-                    ElseIf b.wEventType = 3 Then
+                    If fnCall IsNot Nothing AndAlso b.wEventType = 3 Then
                         If dwParam > 0 Then lCalls = (AITaken(b) - b.lAINotified) \ dwParam
                         b.lAINotified += lCalls * dwParam
-                    ElseIf b.bIrq Then
+                    ElseIf fnCall IsNot Nothing AndAlso b.bIrq Then
                         lCalls = lPulses * If(b.wEventType = 13, 2, 1)
                         b.lIrqCount += lCalls
                     End If
@@ -353,14 +340,10 @@ Public Module UniDAQ
     ' Mode 2 or 3 with a count of 2 or more puts out CLOCK_HZ / count periods.
     Public Function Ixud_SetCounter(ByVal wBoardNo As UShort, ByVal wChannel As UShort, ByVal wMode As UShort, ByVal dwValue As UInteger) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wChannel >= b.sCardInfo.wCounterChannels : wErr = IXUD_NO_CHANNEL
-                Case wMode > 5 : wErr = IXUD_BAD_MODE
-                Case dwValue > &HFFFF : wErr = IXUD_BAD_VALUE
-            End Select
+            Dim b As Board = Find(wBoardNo, wChannel, Function(c) c.wCounterChannels, wErr)
+            If wErr = 0 AndAlso wMode > 5 Then wErr = IXUD_BAD_MODE
+            If wErr = 0 AndAlso dwValue > &HFFFF Then wErr = IXUD_BAD_VALUE
             If wErr <> 0 Then Return Refuse(wBoardNo, "counter " & wChannel & " setting", wErr)
             b.dCntPeriod(wChannel) = If((wMode = 2 OrElse wMode = 3) AndAlso dwValue >= 2, dwValue / CLOCK_HZ, 0)
             b.dCntStart(wChannel) = Seconds()
@@ -372,12 +355,8 @@ Public Module UniDAQ
 
     Public Function Ixud_DisableCounter(ByVal wBoardNo As UShort, ByVal wChannel As UShort) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wChannel >= b.sCardInfo.wCounterChannels : wErr = IXUD_NO_CHANNEL
-            End Select
+            Dim b As Board = Find(wBoardNo, wChannel, Function(c) c.wCounterChannels, wErr)
             If wErr <> 0 Then Return Refuse(wBoardNo, "counter " & wChannel & " disable", wErr)
             b.dCntPeriod(wChannel) = 0
             Report("board " & wBoardNo & " counter " & wChannel & " disabled")
@@ -387,12 +366,8 @@ Public Module UniDAQ
 
     Public Function Ixud_SetFCChannelMode(ByVal wBoardNo As UShort, ByVal wChannel As UShort, ByVal wFreqSelect As UShort, ByVal wMode As UShort) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wChannel >= b.sCardInfo.wCounterChannels : wErr = IXUD_NO_CHANNEL
-            End Select
+            Dim b As Board = Find(wBoardNo, wChannel, Function(c) c.wCounterChannels, wErr)
             If wErr <> 0 Then Return Refuse(wBoardNo, "counter " & wChannel & " input mode", wErr)
             b.wFCMode(wChannel) = wMode
             Report("board " & wBoardNo & " counter " & wChannel & " input mode " & wMode & ", frequency select " & wFreqSelect)
@@ -415,13 +390,9 @@ Public Module UniDAQ
 
     Public Function Ixud_SetDIOMode(ByVal wBoardNo As UShort, ByVal wPortNo As UShort, ByVal wDIOMode As UShort) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wPortNo >= b.sCardInfo.wDIOPorts : wErr = IXUD_NO_CHANNEL
-                Case wDIOMode > 1 : wErr = IXUD_BAD_MODE
-            End Select
+            Dim b As Board = Find(wBoardNo, wPortNo, Function(c) c.wDIOPorts, wErr)
+            If wErr = 0 AndAlso wDIOMode > 1 Then wErr = IXUD_BAD_MODE
             If wErr <> 0 Then Return Refuse(wBoardNo, "port " & wPortNo & " DIO mode", wErr)
             b.wDIOMode(wPortNo) = wDIOMode
             Report("board " & wBoardNo & " port " & wPortNo & " set to " & If(wDIOMode = 0, "DI", "DO"))
@@ -432,13 +403,9 @@ Public Module UniDAQ
     ' Mode 0 triggers when the port's value becomes dwValue, mode 1 when it changes.
     Public Function Ixud_SetDITriggerMode(ByVal wBoardNo As UShort, ByVal wPortNo As UShort, ByVal wMode As UShort, ByVal dwValue As UInteger) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wPortNo >= b.sCardInfo.wDIOPorts : wErr = IXUD_NO_CHANNEL
-                Case wMode > 1 : wErr = IXUD_BAD_MODE
-            End Select
+            Dim b As Board = Find(wBoardNo, wPortNo, Function(c) c.wDIOPorts, wErr)
+            If wErr = 0 AndAlso wMode > 1 Then wErr = IXUD_BAD_MODE
             If wErr <> 0 Then Return Refuse(wBoardNo, "port " & wPortNo & " DI trigger", wErr)
             b.iTrigPort = wPortNo
             b.wTrigMode = wMode
@@ -450,12 +417,8 @@ Public Module UniDAQ
 
     Public Function Ixud_WriteDO(ByVal wBoardNo As UShort, ByVal wPortNo As UShort, ByVal dwDOValue As UInteger) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wPortNo >= b.sCardInfo.wDIOPorts + b.sCardInfo.wDOPorts : wErr = IXUD_NO_CHANNEL
-            End Select
+            Dim b As Board = Find(wBoardNo, wPortNo, Function(c) c.wDIOPorts + c.wDOPorts, wErr)
             If wErr <> 0 Then Return Refuse(wBoardNo, "port " & wPortNo & " write", wErr)
             Dim dwOld As UInteger = b.dwPortValue(wPortNo)
             b.dwPortValue(wPortNo) = dwDOValue
@@ -470,14 +433,10 @@ Public Module UniDAQ
     ' Puts out dwDataBuffer(0 .. dwDataCount - 1) over and over, fSampleRate words a second.
     Public Function Ixud_StartDO(ByVal wBoardNo As UShort, ByVal wPortNo As UShort, ByVal wConfig As UShort, ByVal fSampleRate As Single, ByVal dwDataCount As UInteger, ByVal wStartMode As UShort, ByVal dwDataBuffer() As UInteger) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wPortNo >= b.sCardInfo.wDIOPorts + b.sCardInfo.wDOPorts : wErr = IXUD_NO_CHANNEL
-                Case fSampleRate <= 0 OrElse fSampleRate > 1000000 : wErr = IXUD_BAD_VALUE
-                Case dwDataCount = 0 OrElse dwDataBuffer Is Nothing OrElse dwDataCount > dwDataBuffer.Length : wErr = IXUD_BAD_VALUE
-            End Select
+            Dim b As Board = Find(wBoardNo, wPortNo, Function(c) c.wDIOPorts + c.wDOPorts, wErr)
+            If wErr = 0 AndAlso (fSampleRate <= 0 OrElse fSampleRate > 1000000) Then wErr = IXUD_BAD_VALUE
+            If wErr = 0 AndAlso (dwDataCount = 0 OrElse dwDataBuffer Is Nothing OrElse dwDataCount > dwDataBuffer.Length) Then wErr = IXUD_BAD_VALUE
             If wErr <> 0 Then Return Refuse(wBoardNo, "port " & wPortNo & " DO start", wErr)
             ReDim b.dwDOBuf(wPortNo)(dwDataCount - 1)
             Array.Copy(dwDataBuffer, b.dwDOBuf(wPortNo), dwDataCount)
@@ -490,12 +449,8 @@ Public Module UniDAQ
 
     Public Function Ixud_StopDO(ByVal wBoardNo As UShort, ByVal wPortNo As UShort) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
             Dim wErr As UShort
-            Select Case True
-                Case b Is Nothing : wErr = IXUD_NO_BOARD
-                Case wPortNo >= b.sCardInfo.wDIOPorts + b.sCardInfo.wDOPorts : wErr = IXUD_NO_CHANNEL
-            End Select
+            Dim b As Board = Find(wBoardNo, wPortNo, Function(c) c.wDIOPorts + c.wDOPorts, wErr)
             If wErr <> 0 Then Return Refuse(wBoardNo, "port " & wPortNo & " DO stop", wErr)
             If b.fDORate(wPortNo) > 0 Then
                 Dim dwBuf() As UInteger = b.dwDOBuf(wPortNo)
@@ -519,16 +474,10 @@ Public Module UniDAQ
         Return "board " & wBoardNo & " AO channel " & wChannel & " range " & b.wAORange(wChannel) & " (" & AOLow(b.wAORange(wChannel)) & " to 20 mA), " & Num(b.fAOCurrent(wChannel)) & " mA"
     End Function
 
-    Private Function AOError(ByVal b As Board, ByVal wChannel As UShort) As UShort
-        If b Is Nothing Then Return IXUD_NO_BOARD
-        If wChannel >= b.sCardInfo.wAOChannels Then Return IXUD_NO_CHANNEL
-        Return IXUD_NOERROR
-    End Function
-
     Public Function Ixud_ConfigAO(ByVal wBoardNo As UShort, ByVal wChannel As UShort, ByVal wCfgCode As UShort) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
-            Dim wErr As UShort = AOError(b, wChannel)
+            Dim wErr As UShort
+            Dim b As Board = Find(wBoardNo, wChannel, Function(c) c.wAOChannels, wErr)
             If wErr = 0 AndAlso wCfgCode <> 16 AndAlso wCfgCode <> 17 Then wErr = IXUD_BAD_MODE
             If wErr <> 0 Then Return Refuse(wBoardNo, "AO channel " & wChannel & " range " & wCfgCode, wErr)
             b.wAORange(wChannel) = wCfgCode
@@ -539,8 +488,8 @@ Public Module UniDAQ
 
     Public Function Ixud_WriteAOCurrent(ByVal wBoardNo As UShort, ByVal wChannel As UShort, ByVal fValue As Single) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
-            Dim wErr As UShort = AOError(b, wChannel)
+            Dim wErr As UShort
+            Dim b As Board = Find(wBoardNo, wChannel, Function(c) c.wAOChannels, wErr)
             If wErr = 0 AndAlso (fValue < AOLow(b.wAORange(wChannel)) OrElse fValue > 20) Then wErr = IXUD_BAD_VALUE
             If wErr <> 0 Then Return Refuse(wBoardNo, "AO channel " & wChannel & " " & Num(fValue) & " mA", wErr)
             b.fAOCurrent(wChannel) = fValue
@@ -552,8 +501,8 @@ Public Module UniDAQ
     ' A 12-bit code: 0 at the low end of the range, &HFFF at 20 mA.
     Public Function Ixud_WriteAOCurrentH(ByVal wBoardNo As UShort, ByVal wChannel As UShort, ByVal wValue As UShort) As UShort
         SyncLock oLock
-            Dim b As Board = GetBoard(wBoardNo)
-            Dim wErr As UShort = AOError(b, wChannel)
+            Dim wErr As UShort
+            Dim b As Board = Find(wBoardNo, wChannel, Function(c) c.wAOChannels, wErr)
             If wErr = 0 AndAlso wValue > &HFFF Then wErr = IXUD_BAD_VALUE
             If wErr <> 0 Then Return Refuse(wBoardNo, "AO channel " & wChannel & " code " & wValue, wErr)
             Dim fLow As Single = AOLow(b.wAORange(wChannel))
