@@ -2,11 +2,6 @@ Imports Xunit
 
 Public Class DIOTests
 
-    ' The list's lines after the jumper notes that the form starts with
-    Private Function Messages(ByVal frm As Form) As String()
-        Return Ctl(Of ListBox)(frm, "lstMsg").Items.Cast(Of String).Skip(7).ToArray()
-    End Function
-
     <Fact>
     Sub ActiveCountsCounterInterruptsUntilStop()
         Using frm = Open(New DIO.Form1())
@@ -17,8 +12,8 @@ Public Class DIOTests
             ' Counter 2 at 40000 counts of 80 kHz: two low edges a second
             Dim iCount = CInt(Ctl(Of TextBox)(frm, "tbxAPCCount").Text)
             Assert.InRange(iCount, CInt(2 * swTime.Elapsed.TotalSeconds) - 2, CInt(2 * swTime.Elapsed.TotalSeconds))
-            Assert.Equal({" Register APC OK!!!", "Install IRQ Success!!!", " Stop Counter Trigger", "Stop Interrupt!!", "Remove APC!!"}, Messages(frm).Take(5))
-            Assert.Matches("^Event Count \d+$", Messages(frm).Last())
+            Assert.Equal({" Register APC OK!!!", "Install IRQ Success!!!", " Stop Counter Trigger", "Stop Interrupt!!", "Remove APC!!"}, Messages(frm, 7).Take(5))
+            Assert.Matches("^Event Count \d+$", Messages(frm, 7).Last())
             Assert.Contains("board 0 counter 2 mode 3 count 40000, 2 Hz out", sw.ToString())
             Click(frm, "btnExit")
             Assert.True(frm.IsDisposed)
@@ -32,8 +27,8 @@ Public Class DIOTests
             Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
             After(300, Sub() Click(frm, "cmdActive"))
             Click(frm, "cmdActive")
-            Assert.Equal({"Register APC Error!!", "Install IRQ Error"}, Messages(frm).Take(2))
-            Assert.Equal("Event Count 0", Messages(frm).Last())
+            Assert.Equal({"Register APC Error!!", "Install IRQ Error"}, Messages(frm, 7).Take(2))
+            Assert.Equal("Event Count 0", Messages(frm, 7).Last())
         End Using
     End Sub
 

@@ -2,11 +2,6 @@ Imports Xunit
 
 Public Class PCID128SUIntTests
 
-    ' The list's lines after the jumper and wiring notes that the form starts with
-    Private Function Messages(ByVal frm As Form) As String()
-        Return Ctl(Of ListBox)(frm, "lstMsg").Items.Cast(Of String).Skip(13).ToArray()
-    End Function
-
     <Fact>
     Sub ChangeStatusCountsEveryWriteUntilStop()
         Using frm = Open(New PCI_D128SU_Int.Form1())
@@ -15,10 +10,10 @@ Public Class PCID128SUIntTests
             After(1600, Sub() Click(frm, "cmdActive"))
             Click(frm, "cmdActive")
             Assert.Equal({" Set Port A to DI Mode OK!!!", " Set Port B to DO Mode OK!!!", "SetDITriggerMode OK!!!", " Register APC OK!!!", "Install IRQ Success!!!",
-                          " Stop Counter Trigger", "Stop Interrupt!!", "Remove APC!!"}, Messages(frm).Take(8))
+                          " Stop Counter Trigger", "Stop Interrupt!!", "Remove APC!!"}, Messages(frm, 13).Take(8))
             ' Port B loops back to the trigger: one interrupt a write, the last may not be in yet.
             Dim iWrites = Text.RegularExpressions.Regex.Matches(sw.ToString(), "board 0 port 1 value").Count
-            Dim iEvents = CInt(Messages(frm).Last().Substring("Event Count".Length))
+            Dim iEvents = CInt(Messages(frm, 13).Last().Substring("Event Count".Length))
             Assert.InRange(iEvents, Math.Max(4, iWrites - 1), iWrites)
             Assert.Equal(CStr(iWrites), Ctl(Of TextBox)(frm, "DoVAL").Text)
             sw = Lines()
@@ -34,7 +29,7 @@ Public Class PCID128SUIntTests
             Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
             After(300, Sub() Click(frm, "cmdActive"))
             Click(frm, "cmdActive")
-            Assert.Equal({"Set Port A to DI Mode Error!!", "Set Port B to DO Mode Error!!", "SetDITriggerMode Error!!", "Register APC Error!!", "Install IRQ Error"}, Messages(frm).Take(5))
+            Assert.Equal({"Set Port A to DI Mode Error!!", "Set Port B to DO Mode Error!!", "SetDITriggerMode Error!!", "Register APC Error!!", "Install IRQ Error"}, Messages(frm, 13).Take(5))
         End Using
     End Sub
 

@@ -20,6 +20,11 @@ Friend Module Ui
         Ctl(Of Button)(frm, szName).PerformClick()
     End Sub
 
+    ' The lines of the form's lstMsg after the iNotes notes that it starts with.
+    Function Messages(ByVal frm As Form, ByVal iNotes As Integer) As String()
+        Return Ctl(Of ListBox)(frm, "lstMsg").Items.Cast(Of String).Skip(iNotes).ToArray()
+    End Function
+
     ' Sends what the stand-in prints from now on to the returned writer.
     Function Lines() As StringWriter
         Dim sw As New StringWriter
