@@ -16,6 +16,13 @@ Public Module UniDAQ
 
     Private Const CLOCK_HZ As Double = 80000            ' counter clock, jumper J26
 
+    ' For tests: what the two boards can't show. The defaults give the boards described above;
+    ' a test sets one before the program opens the driver, and puts it back.
+    Public wSimBoards As UShort = 2                     ' boards that Ixud_DriverInit finds
+    Public wSimCounters As UShort = 16                  ' counters on board 0
+    Public wSimStopAIError As UShort = 0                ' code that Ixud_StopAI refuses with, 0 for none
+    Public wSimBufferStatus As UShort = 1               ' status that Ixud_GetBufferStatus gives
+
     Public Structure IXUD_CARD_INFO
         Public wAIChannels As UShort
         Public wAOChannels As UShort
@@ -130,7 +137,8 @@ Public Module UniDAQ
 
     Public Function Ixud_DriverInit(ByRef wTotalBoards As UShort) As UShort
         SyncLock oLock
-            aBoards = {New Board("SIM-MULTI", 16, 2, 2, 1, 16), New Board("SIM-AI8", 8, 0, 0, 0, 0)}
+            aBoards = {New Board("SIM-MULTI", 16, 2, 2, 1, wSimCounters), New Board("SIM-AI8", 8, 0, 0, 0, 0)}
+            ReDim Preserve aBoards(wSimBoards - 1)
             swClock.Restart()
             If thEvents Is Nothing Then
                 thEvents = New Thread(AddressOf EventLoop)
@@ -213,6 +221,7 @@ Public Module UniDAQ
         SyncLock oLock
             Dim b As Board = GetBoard(wBoardNo)
             If b Is Nothing Then Return Refuse(wBoardNo, "AI stop", IXUD_NO_BOARD)
+            If wSimStopAIError <> 0 Then Return Refuse(wBoardNo, "AI stop", wSimStopAIError)
             If b.dAIStop = Double.MaxValue Then
                 b.dAIStop = Seconds()
                 Report("board " & wBoardNo & " AI stopped, " & AITaken(b) & " samples taken")
@@ -240,7 +249,7 @@ Public Module UniDAQ
         SyncLock oLock
             Dim b As Board = GetBoard(wBoardNo)
             If b Is Nothing Then Return IXUD_NO_BOARD
-            wBufferStatus = 1
+            wBufferStatus = wSimBufferStatus
             dwDataCount = Math.Min(AITaken(b), b.dwBufSizeKB * 1024L \ 4)
         End SyncLock
         Return IXUD_NOERROR
