@@ -32,7 +32,7 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim i As UInt16
+        Dim i As Integer
 
         MyFuncAddr = New CallBackFun(AddressOf MyApcFunction)
         wRtn = Ixud_DriverInit(wTotalBoards)
@@ -54,8 +54,8 @@ Public Class Form1
         Next i
 
         ' Setting the index raises SelectedIndexChanged, which fills the channel list and default
-        ' selections.
-        cbxSelBoard.SelectedIndex = 0
+        ' selections. With no boards there is nothing to start.
+        If wTotalBoards > 0 Then cbxSelBoard.SelectedIndex = 0 Else btnActive.Enabled = False
 
     End Sub
     Private Sub cbxSelBoard_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxSelBoard.SelectedIndexChanged
@@ -99,6 +99,7 @@ Public Class Form1
 
                 MsgBox("AI Config Error!!Error Code:" + wRtn.ToString)
                 btnActive_Click(sender, e)
+                Exit Sub
 
             End If
 
@@ -108,6 +109,7 @@ Public Class Form1
             If (wRtn <> IXUD_NOERROR) Then
                 MsgBox("SetEventCallback Error" + wRtn.ToString)
                 btnActive_Click(sender, e)
+                Exit Sub
             End If
 
             wFrontFlag = -1
@@ -126,7 +128,6 @@ Public Class Form1
 
             If (wRtn <> IXUD_NOERROR) Then
                 MsgBox("Stop AI Error!!Error Code:" + wRtn.ToString)
-                btnActive_Click(sender, e)
             End If
 
             wRtn = Ixud_RemoveEventCallback(wBoardNo, 1)
@@ -149,6 +150,11 @@ Public Class Form1
         Graphics.Dispose()
 
 
+    End Sub
+
+    ' Closing the window while running stops the run, so the loop above ends.
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If (btnActive.Text = "&STOP") Then btnActive_Click(sender, e)
     End Sub
 
     Private Sub cbxConfig_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxConfig.SelectedIndexChanged
@@ -290,6 +296,7 @@ Public Class Form1
         g.DrawLines(MyPen1, MyDataBuffer2)
 
         MyPen1.Dispose()
+        MyPen2.Dispose()
 
     End Sub
 
@@ -306,6 +313,8 @@ Public Class Form1
             wRtn = Ixud_GetAIBuffer(wBoardNo, dwDataNum, fRecoderBuf)
             If (wRtn <> IXUD_NOERROR) Then
                 MsgBox("Get AI Buffer Error!!Error Code:" + wRtn.ToString)
+                bProcessing = False
+                Exit Sub
             End If
             wRtn = Ixud_GetBufferStatus(wBoardNo, wBufStatus, dwBufDataNum)
             If (wRtn <> IXUD_NOERROR) Then
@@ -314,7 +323,9 @@ Public Class Form1
 
             If (wBufStatus <> 1) Then
                 MsgBox("Buffer have error!!!")
-                btnActive.Text = "&STOP"
+                ' Stops the run as a STOP click does, on the form's own thread.
+                If btnActive.Text = "&STOP" Then btnActive.Invoke(New MethodInvoker(AddressOf btnActive.PerformClick))
+                bProcessing = False
                 Exit Sub
             End If
 
