@@ -18,4 +18,18 @@ Public Class TMC12PWMTests
         End Using
     End Sub
 
+    <Fact>
+    Sub StartWithoutBoardOrCountersLeavesPWMOff()
+        Using frm = Open(New TMC12PWM.Form1()), msg As New MsgBoxCloser(frm)
+            Dim sw = Lines()
+            Click(frm, "btnActive")
+            Assert.Equal("PCI-TMC12A PWM Output Sample Program", frm.Text)
+            Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
+            Click(frm, "btnActive")
+            Assert.Equal(1, msg.iClosed)
+            Assert.Equal(" 1: SIM-AI8 PWM Output Sample Program", frm.Text)
+            Assert.Contains("board 1 refused counter 0 setting", sw.ToString())
+        End Using
+    End Sub
+
 End Class

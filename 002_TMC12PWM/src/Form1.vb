@@ -30,7 +30,7 @@ Public Class Form1
         ReDim sCardInfo(wTotalBoards - 1)
         ReDim sDevInfo(wTotalBoards - 1)
 
-        For i As UInt16 = CUInt(0) To wTotalBoards - 1
+        For i As Integer = 0 To wTotalBoards - 1
             wRtn = Ixud_GetCardInfo(i, sGetDevInfo, sGetCardInfo, szModelName)
 
             If szModelName <> "0" Then
@@ -59,6 +59,8 @@ Public Class Form1
         Dim iFreq As Long
         Dim iDuty As Long
 
+        ' Nothing to start before a board is picked
+        If cbxBoardNo.SelectedIndex < 0 Then Exit Sub
         wBoardNo = cbxBoardNo.SelectedIndex
         ' Must match the 80 kHz clock set by jumper J26 in the setup panel, or every period and
         ' duty count is off by the same ratio.
@@ -68,6 +70,10 @@ Public Class Form1
         ' Period in clock counts, rounded to an integer: 1000 Hz gives 80000 / 1000 = 80.
         iFreq = CInt(FreqRate / CSng(tbxFrequency.Text))
         wRtn = Ixud_SetCounter(wBoardNo, wCounter, wMode, iFreq)
+        If wRtn <> IXUD_NOERROR Then
+            MsgBox("Set Counter Error!!Error Code:" + Str(wRtn))
+            Exit Sub
+        End If
 
         wCounter = 1
         wMode = 1
