@@ -25,7 +25,7 @@ Public Class Form1
         ReDim sDevInfo(wTotalBoards - 1)
 
         ' Display Board ID and Device Name
-        For wBoardNo As UShort = 0 To wTotalBoards - 1
+        For wBoardNo As Integer = 0 To wTotalBoards - 1
             wRtn = Ixud_GetCardInfo(wBoardNo, sGetDevInfo, sGetCardInfo, szModelName)
             ' A model name of "0" is listed as "Err Device" rather than skipped.
             If szModelName <> "0" Then
@@ -34,14 +34,20 @@ Public Class Form1
                 cbxBoardNo.Items.Add(Str(wBoardNo) & ": " & "Err Device")
             End If
         Next wBoardNo
-        cbxBoardNo.SelectedIndex = 0
+        ' With no boards there is nothing to start.
+        If wTotalBoards > 0 Then cbxBoardNo.SelectedIndex = 0 Else cmdActive.Enabled = False
         cbxTrigger.SelectedIndex = 0
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        ' The driver is closed before the form closes.
-        wRtn = Ixud_DriverClose()
+        ' The form closes first, so a running count is stopped before the driver is closed.
         Me.Close()
+        wRtn = Ixud_DriverClose()
+    End Sub
+
+    ' Closing the window while counting stops the count as STOP does, so the loop below ends.
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If cmdActive.Text = "&STOP" Then Button1_Click(sender, e)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
