@@ -21,13 +21,13 @@ Public Class DOContTests
     End Sub
 
     <Fact>
-    Sub BoardWithoutPortsSaysSoAndClosesTheDriver()
+    Sub BoardWithoutPortsSaysSoAndClosesTheProgram()
         Using frm = Open(New DOCont.frm_AO()), msg As New MsgBoxCloser(frm)
             Dim sw = Lines()
             Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
             Assert.Equal(1, msg.iClosed)
-            Assert.Empty(Ctl(Of ComboBox)(frm, "cbxPort").Items)
             Assert.Contains("driver closed", sw.ToString())
+            Assert.True(frm.IsDisposed)
         End Using
     End Sub
 

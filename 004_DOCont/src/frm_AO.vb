@@ -24,6 +24,7 @@ Public Class frm_AO
         Else
             MsgBox("None DO Channel")
             Call Ixud_DriverClose()
+            Me.Close()
         End If
     End Sub
 
@@ -41,6 +42,7 @@ Public Class frm_AO
             ' The rate box is in kHz and the call takes Hz, so 100.0 becomes 100000; 512 words
             ' from dwDOBuf repeat.
             wRtn = Ixud_StartDO(wBoardNo, cbxPort.SelectedIndex, &H0, CType(CType(tbxRate.Text, Single) * 1000.0, Single), MAX_DATA_NUM, &H0, dwDOBuf)
+            If wRtn <> 0 Then cmdActive.Text = "&ACTIVE"
         Else
             cmdActive.Text = "&ACTIVE"
             wRtn = Ixud_StopDO(wBoardNo, cbxPort.SelectedIndex)
@@ -66,7 +68,8 @@ Public Class frm_AO
             If wRtn Then MsgBox("Get Card Information Err")
             cbxBoardNo.Items.Add(Str(i) & " " & sModelName)
         Next
-        ' Setting the index raises SelectedIndexChanged, which fills the port list.
-        cbxBoardNo.SelectedIndex = 0
+        ' Setting the index raises SelectedIndexChanged, which fills the port list. With no boards
+        ' there is nothing to start.
+        If wTotalBoards > 0 Then cbxBoardNo.SelectedIndex = 0 Else cmdActive.Enabled = False
     End Sub
 End Class
