@@ -32,13 +32,13 @@ Public Class AOTests
     End Sub
 
     <Fact>
-    Sub BoardWithoutAOSaysSoAndClosesTheDriver()
+    Sub BoardWithoutAOSaysSoAndClosesTheProgram()
         Using frm = Open(New AO.frm_AO()), msg As New MsgBoxCloser(frm)
             Dim sw = Lines()
             Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
             Assert.Equal(1, msg.iClosed)
-            Assert.Empty(Ctl(Of ComboBox)(frm, "cbxAOCh").Items)
             Assert.Contains("driver closed", sw.ToString())
+            Assert.True(frm.IsDisposed)
         End Using
     End Sub
 

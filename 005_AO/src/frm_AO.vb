@@ -27,6 +27,7 @@ Partial Public Class frm_AO
 		Else
 			MsgBox("None AO Channel")
 			UniDAQ.Ixud_DriverClose()
+			Me.Close()
 		End If
 	End Sub
 	
@@ -63,7 +64,13 @@ Partial Public Class frm_AO
 			cbxBoardNo.Items.Add(Str(I) & " " & sModelName)
 		Next I
 		' Setting the index raises SelectedIndexChanged, which fills the channel list for board 0.
-		cbxBoardNo.SelectedIndex = 0
+		' With no boards there is nothing to output to.
+		If wTotalBoards > 0 Then
+			cbxBoardNo.SelectedIndex = 0
+		Else
+			cmdActive.Enabled = False
+			OutputHex.Enabled = False
+		End If
 	End Sub
 
 	Private Sub OutputHex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutputHex.Click
