@@ -26,7 +26,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim wBrdNo As UShort
+        Dim wBrdNo As Integer
 
         ' Kept in a field rather than a local so the delegate stays referenced while the driver
         ' may call it.
@@ -45,15 +45,17 @@ Public Class Form1
                 cbxBoardNo.Items.Add(Str(wBrdNo) & ": Err Device")
             End If
         Next wBrdNo
-        cbxBoardNo.SelectedIndex = 0
+        ' With no boards there is nothing to start.
+        If wTotalBoards > 0 Then cbxBoardNo.SelectedIndex = 0 Else cmdActive.Enabled = False
         TriggerMode.SelectedIndex = 0
         DOvalue = 0
     End Sub
 
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        wRtn = Ixud_DriverClose()
+        ' The form closes first, so the IRQ and callback are removed before the driver is closed.
         Me.Close()
+        wRtn = Ixud_DriverClose()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
@@ -150,6 +152,8 @@ Public Class Form1
         wRtn = Ixud_RemoveEventCallback(wBoardNo, 0)
         wRtn = Ixud_RemoveIrq(wBoardNo)
         Timer1.Enabled = False
+        ' Ends the loop in Button1_Click when the window closes while running.
+        cmdActive.Text = "&ACTIVE"
     End Sub
 
 End Class
