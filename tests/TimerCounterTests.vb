@@ -30,4 +30,18 @@ Public Class TimerCounterTests
         End Using
     End Sub
 
+    <Fact>
+    Sub ActiveReadsOnlyTheBoardsCounters()
+        UniDAQ.wSimCounters = 4
+        Try
+            Using frm = Open(New Timer_Counter.form()), msg As New MsgBoxCloser(frm)
+                Click(frm, "cmdActive")
+                Assert.Equal(0, msg.iClosed)
+                Assert.Equal(4, Ctl(Of ListBox)(frm, "ListBox1").Items.Count)
+            End Using
+        Finally
+            UniDAQ.wSimCounters = 16
+        End Try
+    End Sub
+
 End Class

@@ -28,10 +28,11 @@ Partial Public Class form
         Dim i As Integer
         Dim wData As Long
         ListBox1.Items.Clear()
-        For i = 0 To 15
+        For i = 0 To sCardInfo(wBoardNo).wCounterChannels - 1
             wRtn = UniDAQ.Ixud_ReadCounter(wBoardNo, i, wData)
             If wRtn Then
                 MsgBox("Error!" & Str(wRtn))
+                Continue For
             End If
             ' For channel 3 reading 42, this shows "Channel 03  00042".
             ListBox1.Items.Add("Channel " & Format(i, "##00") & "  " & Format(wData, "###00000"))
@@ -56,7 +57,7 @@ Partial Public Class form
             MsgBox("Driver Initial Error!!Error Code:" & Str(wRtn))
             End
         End If
-        For i = 0 To wTotalBoards - 1US
+        For i = 0 To wTotalBoards - 1
             wRtn = UniDAQ.Ixud_GetCardInfo(i, sDevInfo(i), sCardInfo(i), sModelName)
             If wRtn Then
                 MsgBox("Get Card Information Err")
@@ -66,10 +67,10 @@ Partial Public Class form
             cbxBoardNo.Items.Add(Str(i) & " " & sModelName)
         Next i
         ' Setting the index raises SelectedIndexChanged, which sets wBoardNo and enables or
-        ' disables Active.
-        cbxBoardNo.SelectedIndex = 0
+        ' disables Active. With no boards there is nothing to select.
+        If wTotalBoards > 0 Then cbxBoardNo.SelectedIndex = 0
         For i = 0 To wTotalBoards - 1S
-            For k = 0 To 15
+            For k = 0 To sCardInfo(i).wCounterChannels - 1
                 wRtn = UniDAQ.Ixud_SetFCChannelMode(i, k, CType(UniDAQ.IXUD_FREQ_SELECT.IXUD_FREQ_75KHZ, Short), CType(UniDAQ.IXUD_FC_MODE.IXUD_FC_BYPASS, Short))
             Next
         Next
