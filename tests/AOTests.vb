@@ -31,15 +31,4 @@ Public Class AOTests
         End Using
     End Sub
 
-    <Fact>
-    Sub BoardWithoutAOSaysSoAndClosesTheProgram()
-        Using frm = Open(New AO.frm_AO()), msg As New MsgBoxCloser(frm)
-            Dim sw = Lines()
-            Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
-            Assert.Equal(1, msg.iClosed)
-            Assert.Contains("driver closed", sw.ToString())
-            Assert.True(frm.IsDisposed)
-        End Using
-    End Sub
-
 End Class

@@ -20,15 +20,4 @@ Public Class DOContTests
         End Using
     End Sub
 
-    <Fact>
-    Sub BoardWithoutPortsSaysSoAndClosesTheProgram()
-        Using frm = Open(New DOCont.frm_AO()), msg As New MsgBoxCloser(frm)
-            Dim sw = Lines()
-            Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
-            Assert.Equal(1, msg.iClosed)
-            Assert.Contains("driver closed", sw.ToString())
-            Assert.True(frm.IsDisposed)
-        End Using
-    End Sub
-
 End Class

@@ -25,6 +25,21 @@ Public Class EveryProgramTests
         End Try
     End Sub
 
+    ' 004 and 005 on a board without DO ports or AO channels: a message, then the driver and
+    ' the program close.
+    <Fact>
+    Sub BoardWithoutOutputsSaysSoAndClosesTheProgram()
+        For Each fnNew In New Func(Of Form)() {Function() New DOCont.frm_AO(), Function() New AO.frm_AO()}
+            Using frm = Open(fnNew()), msg As New MsgBoxCloser(frm)
+                Dim sw = Lines()
+                Ctl(Of ComboBox)(frm, "cbxBoardNo").SelectedIndex = 1
+                Assert.Equal(1, msg.iClosed)
+                Assert.Contains("driver closed", sw.ToString())
+                Assert.True(frm.IsDisposed)
+            End Using
+        Next
+    End Sub
+
     ' Closing the window while a run loops in its Active click stops the run and ends the loop.
     <Fact>
     Sub ClosingWhileRunningStopsTheRun()

@@ -59,7 +59,7 @@ Public Class Form1
         Dim iFreq As Long
         Dim iDuty As Long
 
-        ' Nothing to start before a board is picked
+        ' Nothing to start before a board is picked.
         If cbxBoardNo.SelectedIndex < 0 Then Exit Sub
         wBoardNo = cbxBoardNo.SelectedIndex
         ' Must match the 80 kHz clock set by jumper J26 in the setup panel, or every period and
