@@ -1,4 +1,4 @@
-Imports AIPacerContCall.UniDAQ
+Imports UniDAQ
 ''' <summary>
 ''' Form for one continuous timed AI run at a time. The text of btnActive is its run state:
 ''' "&amp;ACTIVE" means idle and "&amp;STOP" means running.

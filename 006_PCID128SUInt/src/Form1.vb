@@ -1,5 +1,5 @@
 Imports System
-Imports Automation.UniDAQ
+Imports UniDAQ
 
 Public Class Form1
     Dim wRtn As UShort
