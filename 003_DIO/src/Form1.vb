@@ -39,7 +39,7 @@ Public Class Form1
         cbxTrigger.SelectedIndex = 0
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' The form closes first, so a running count is stopped before the driver is closed.
         Me.Close()
         wRtn = Ixud_DriverClose()
@@ -47,10 +47,10 @@ Public Class Form1
 
     ' Closing the window while counting stops the count as STOP does, so the loop below ends.
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If cmdActive.Text = "&STOP" Then Button1_Click(sender, e)
+        If cmdActive.Text = "&STOP" Then cmdActive_Click(sender, e)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
+    Private Sub cmdActive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
         Dim wTrigger As Integer                      ' The trigger edge
         ' The button caption is the only run/stop state, so the comparison must match the
         ' ampersand as well as the letters.

@@ -52,13 +52,13 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' The form closes first, so the IRQ and callback are removed before the driver is closed.
         Me.Close()
         wRtn = Ixud_DriverClose()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
+    Private Sub cmdActive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActive.Click
         Dim wAMode As Integer
         Dim wEventType As Integer
         Dim dwCallbackAddr As UInteger
@@ -152,7 +152,7 @@ Public Class Form1
         wRtn = Ixud_RemoveEventCallback(wBoardNo, 0)
         wRtn = Ixud_RemoveIrq(wBoardNo)
         Timer1.Enabled = False
-        ' Ends the loop in Button1_Click when the window closes while running.
+        ' Ends the loop in cmdActive_Click when the window closes while running.
         cmdActive.Text = "&ACTIVE"
     End Sub
 

@@ -11,7 +11,7 @@ Partial Public Class form
     Dim sDevInfo(32) As UniDAQ.IXUD_DEVICE_INFO
     Dim wBoardNo As UShort
     Public sModelName As New String(" "c, 20)
-    Private Sub cbxBoardNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxBoardNo.SelectedIndexChanged
+    Private Sub cbxBoardNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxBoardNo.SelectedIndexChanged
         Text = cbxBoardNo.Text & "  Timer Counter"
         wBoardNo = Val(CStr(cbxBoardNo.SelectedIndex))
 
