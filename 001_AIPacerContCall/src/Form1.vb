@@ -253,11 +253,9 @@ Public Class Form1
     Private Sub PlotData(ByVal g As Graphics)
 
         Dim MyPen1 As New Pen(System.Drawing.Color.Red)
-        Dim MyPen2 As New Pen(System.Drawing.Color.Black)
         Dim MyDataBuffer(dwDataNum - 1) As PointF
         Dim MyDataBuffer2(1) As PointF
 
-        Dim AryCounter As Integer
         Dim AryLength As Integer
 
         ' UInt16 limits the plot loops to 65536 points, so dwDataNum must not exceed that.
@@ -296,7 +294,6 @@ Public Class Form1
         g.DrawLines(MyPen1, MyDataBuffer2)
 
         MyPen1.Dispose()
-        MyPen2.Dispose()
 
     End Sub
 

@@ -13,7 +13,7 @@ Public Class Form1
     Private mpbo() As PictureBox                        ' Frame Of Out port
     Private mpbof(31) As Boolean                        ' Save Buffer Of Out port
     Private mpbi() As PictureBox                        ' Frame Of In Port
-    Private mrbSetDio() As radiobutton                  ' Frame In and Out port select
+    Private mrbSetDio() As RadioButton                  ' Frame In and Out port select
     Private wSetDioMode As UInt16                       ' save port mode(in or out)
     Private wDirectorDioMode As UInteger                ' save port mode(before setting)
     Public wApcCount As Integer                         ' Store APC (DIO) counter 
@@ -57,7 +57,7 @@ Public Class Form1
         If cmdActive.Text = "&ACTIVE" Then          ' if not active
             ' Every board gets a list entry, even a failed one, so the list index equals the board
             ' number.
-            wBoardNo = Val(cbxBoardNo.SelectedIndex)
+            wBoardNo = cbxBoardNo.SelectedIndex
             wApcCount = 0
             cmdActive.Text = "&STOP"
             ' Setting the Trigger Type 

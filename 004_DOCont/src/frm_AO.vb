@@ -11,12 +11,12 @@ Public Class frm_AO
     Public sModelName As String = New String(" "c, 20)
 
     Private Sub cbxBoardNo_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbxBoardNo.SelectedIndexChanged
-        wBoardNo = CInt(cbxBoardNo.SelectedIndex)
+        wBoardNo = cbxBoardNo.SelectedIndex
         cbxPort.Items.Clear()
         Me.Text = cbxBoardNo.Text & " Digital Output Cont. Sample Program"
         If (sCardInfo(wBoardNo).wDIOPorts + sCardInfo(wBoardNo).wDOPorts) > 0 Then
             Dim i As Short
-            For i = 0 To CShort((sCardInfo(wBoardNo).wDIOPorts + sCardInfo(wBoardNo).wDOPorts) - 1)
+            For i = 0 To sCardInfo(wBoardNo).wDIOPorts + sCardInfo(wBoardNo).wDOPorts - 1
                 cbxPort.Items.Add("Port " & Str(i))
             Next
             cbxPort.SelectedIndex = 0
@@ -29,7 +29,7 @@ Public Class frm_AO
     End Sub
 
     Private Sub cmdActive_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdActive.Click
-        wBoardNo = Val(CStr(cbxBoardNo.SelectedIndex))
+        wBoardNo = cbxBoardNo.SelectedIndex
         ' The button caption is the only record of whether output is running, so it must match
         ' these literals.
         If cmdActive.Text = "&ACTIVE" Then
@@ -41,7 +41,7 @@ Public Class frm_AO
             Next i
             ' The rate box is in kHz and the call takes Hz, so 100.0 becomes 100000; 512 words
             ' from dwDOBuf repeat.
-            wRtn = Ixud_StartDO(wBoardNo, cbxPort.SelectedIndex, &H0, CType(CType(tbxRate.Text, Single) * 1000.0, Single), MAX_DATA_NUM, &H0, dwDOBuf)
+            wRtn = Ixud_StartDO(wBoardNo, cbxPort.SelectedIndex, &H0, CType(tbxRate.Text, Single) * 1000.0, MAX_DATA_NUM, &H0, dwDOBuf)
             If wRtn <> 0 Then cmdActive.Text = "&ACTIVE"
         Else
             cmdActive.Text = "&ACTIVE"
@@ -63,7 +63,7 @@ Public Class frm_AO
         End If
         Dim i As Short
         ' Combo order equals board number, which later handlers rely on.
-        For i = 0 To CShort(wTotalBoards - 1)
+        For i = 0 To wTotalBoards - 1
             wRtn = Ixud_GetCardInfo(i, sDevInfo(i), sCardInfo(i), sModelName)
             If wRtn Then MsgBox("Get Card Information Err")
             cbxBoardNo.Items.Add(Str(i) & " " & sModelName)

@@ -33,10 +33,10 @@ Partial Public Class frm_AO
 	
 	Private Sub cmdActive_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdActive.Click
 		
-		wBoardNo = Val(cbxBoardNo.SelectedIndex)
+		wBoardNo = cbxBoardNo.SelectedIndex
         ' Range code is the item index plus 16, so the first item gives 16 (0–20 mA) and the
         ' second 17 (4–20 mA); the range list order must match those codes.
-        wRtn = UniDAQ.Ixud_ConfigAO(wBoardNo, cbxAOCh.SelectedIndex, CUShort(cbxAOCfg.SelectedIndex + 16))
+        wRtn = UniDAQ.Ixud_ConfigAO(wBoardNo, cbxAOCh.SelectedIndex, cbxAOCfg.SelectedIndex + 16)
         wRtn = UniDAQ.Ixud_WriteAOCurrent(wBoardNo, cbxAOCh.SelectedIndex, tbxAOVal.Text)
 	End Sub
 	

@@ -71,7 +71,7 @@ Public Class Form1
         If cmdActive.Text = "&ACTIVE" Then
             ' The board number is the list index, so the list must keep the order the load loop
             ' filled it in.
-            wBoardNo = Val(cbxBoardNo.SelectedIndex)
+            wBoardNo = cbxBoardNo.SelectedIndex
             'Set Port A as DI Mode
             wRtn = Ixud_SetDIOMode(wBoardNo, 0, 0)
             If wRtn <> 0 Then

@@ -13,7 +13,7 @@ Partial Public Class form
     Public sModelName As New String(" "c, 20)
     Private Sub cbxBoardNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxBoardNo.SelectedIndexChanged
         Text = cbxBoardNo.Text & "  Timer Counter"
-        wBoardNo = Val(CStr(cbxBoardNo.SelectedIndex))
+        wBoardNo = cbxBoardNo.SelectedIndex
 
         If sCardInfo(wBoardNo).wCounterChannels = 0 Then
             MsgBox("Not support timer counter")
@@ -69,9 +69,9 @@ Partial Public Class form
         ' Setting the index raises SelectedIndexChanged, which sets wBoardNo and enables or
         ' disables Active. With no boards there is nothing to select.
         If wTotalBoards > 0 Then cbxBoardNo.SelectedIndex = 0
-        For i = 0 To wTotalBoards - 1S
+        For i = 0 To wTotalBoards - 1
             For k = 0 To sCardInfo(i).wCounterChannels - 1
-                wRtn = UniDAQ.Ixud_SetFCChannelMode(i, k, CType(UniDAQ.IXUD_FREQ_SELECT.IXUD_FREQ_75KHZ, Short), CType(UniDAQ.IXUD_FC_MODE.IXUD_FC_BYPASS, Short))
+                wRtn = UniDAQ.Ixud_SetFCChannelMode(i, k, UniDAQ.IXUD_FREQ_SELECT.IXUD_FREQ_75KHZ, UniDAQ.IXUD_FC_MODE.IXUD_FC_BYPASS)
             Next
         Next
     End Sub
