@@ -95,7 +95,7 @@ Public Class Form1
             ' Exit stays disabled while sampling, so the driver is not closed during a run.
             btnExit.Enabled = False
 
-            If (wRtn > 0) Then
+            If (wRtn <> IXUD_NOERROR) Then
 
                 MsgBox("AI Config Error!!Error Code:" + wRtn.ToString)
                 btnActive_Click(sender, e)

@@ -72,14 +72,14 @@ Public Class Form1
             ' Register APC function to tell the OS when interrupt occurs, what 
             ' function have to be execute.
             wRtn = Ixud_SetEventCallback(wBoardNo, wTrigger, 1, Nothing, AddressOf MyApcFunction, Nothing)
-            If wRtn <> 0 Then
+            If wRtn <> IXUD_NOERROR Then
                 lstMsg.Items.Add("Register APC Error!!")
             Else
                 lstMsg.Items.Add(" Register APC OK!!!")
             End If
             ' Install IRQ 
             wRtn = Ixud_InstallIrq(wBoardNo, 1)
-            If wRtn <> 0 Then
+            If wRtn <> IXUD_NOERROR Then
                 lstMsg.Items.Add("Install IRQ Error")
             Else
                 lstMsg.Items.Add("Install IRQ Success!!!")

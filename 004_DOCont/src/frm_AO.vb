@@ -42,7 +42,7 @@ Public Class frm_AO
             ' The rate box is in kHz and the call takes Hz, so 100.0 becomes 100000; 512 words
             ' from dwDOBuf repeat.
             wRtn = Ixud_StartDO(wBoardNo, cbxPort.SelectedIndex, &H0, CType(tbxRate.Text, Single) * 1000.0, MAX_DATA_NUM, &H0, dwDOBuf)
-            If wRtn <> 0 Then cmdActive.Text = "&ACTIVE"
+            If wRtn <> IXUD_NOERROR Then cmdActive.Text = "&ACTIVE"
         Else
             cmdActive.Text = "&ACTIVE"
             wRtn = Ixud_StopDO(wBoardNo, cbxPort.SelectedIndex)
@@ -57,7 +57,7 @@ Public Class frm_AO
 
     Private Sub frm_AO_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         wRtn = Ixud_DriverInit(wTotalBoards)
-        If wRtn <> 0 Then
+        If wRtn <> IXUD_NOERROR Then
             MsgBox("Driver Initial Error!!Error Code:" & Str(wRtn))
             End
         End If

@@ -51,14 +51,14 @@ Partial Public Class frm_AO
 		Dim I As Short
 		
         wRtn = UniDAQ.Ixud_DriverInit(wTotalBoards)
-		If wRtn <> 0 Then
+		If wRtn <> UniDAQ.IXUD_NOERROR Then
 			MsgBox("Driver Initial Error!!" & "Error Code:" & Str(wRtn))
 			End
 		End If
 		For I = 0 To wTotalBoards - 1
 			'Load the card information
 			wRtn = UniDAQ.Ixud_GetCardInfo(I, sDevInfo(I), sCardInfo(I), sModelName)
-			If wRtn <> 0 Then
+			If wRtn <> UniDAQ.IXUD_NOERROR Then
 				MsgBox("Get Card Information Err")
 			End If
 			cbxBoardNo.Items.Add(Str(I) & " " & sModelName)

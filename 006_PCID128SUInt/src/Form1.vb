@@ -74,14 +74,14 @@ Public Class Form1
             wBoardNo = cbxBoardNo.SelectedIndex
             'Set Port A as DI Mode
             wRtn = Ixud_SetDIOMode(wBoardNo, 0, 0)
-            If wRtn <> 0 Then
+            If wRtn <> IXUD_NOERROR Then
                 lstMsg.Items.Add("Set Port A to DI Mode Error!!")
             Else
                 lstMsg.Items.Add(" Set Port A to DI Mode OK!!!")
             End If
             'Set Port B as DO Mode
             wRtn = Ixud_SetDIOMode(wBoardNo, 1, 1)
-            If wRtn <> 0 Then
+            If wRtn <> IXUD_NOERROR Then
                 lstMsg.Items.Add("Set Port B to DO Mode Error!!")
             Else
                 lstMsg.Items.Add(" Set Port B to DO Mode OK!!!")
@@ -91,7 +91,7 @@ Public Class Form1
             ' wAMode follows the TriggerMode list order: 0 is compare, 1 is change status. The 5
             ' matches the compare value shown in the message list.
             wRtn = Ixud_SetDITriggerMode(wBoardNo, 1, wAMode, 5)
-            If wRtn <> 0 Then
+            If wRtn <> IXUD_NOERROR Then
                 lstMsg.Items.Add("SetDITriggerMode Error!!")
             Else
                 lstMsg.Items.Add("SetDITriggerMode OK!!!")
@@ -100,14 +100,14 @@ Public Class Form1
             cmdActive.Text = "&STOP"
             wEventType = 9
             wRtn = Ixud_SetEventCallback(wBoardNo, wEventType, 1, dwCallbackAddr, FuncAddress, 0)
-            If wRtn <> 0 Then
+            If wRtn <> IXUD_NOERROR Then
                 lstMsg.Items.Add("Register APC Error!!")
             Else
                 lstMsg.Items.Add(" Register APC OK!!!")
             End If
             'Install IRQ
             wRtn = Ixud_InstallIrq(wBoardNo, 1)
-            If wRtn <> 0 Then
+            If wRtn <> IXUD_NOERROR Then
                 lstMsg.Items.Add("Install IRQ Error")
             Else
                 lstMsg.Items.Add("Install IRQ Success!!!")
